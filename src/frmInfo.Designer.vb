@@ -43,6 +43,7 @@ Partial Class frmInfo
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.lblLink = New System.Windows.Forms.LinkLabel()
+        Me.lblLicenseKey2 = New System.Windows.Forms.Label()
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel2.SuspendLayout()
@@ -232,6 +233,7 @@ Partial Class frmInfo
         'Panel2
         '
         Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.lblLicenseKey2)
         Me.Panel2.Controls.Add(Me.Label2)
         Me.Panel2.Controls.Add(Me.lblLink)
         Me.Panel2.Controls.Add(Me.Panel1)
@@ -263,6 +265,16 @@ Partial Class frmInfo
         Me.lblLink.TabIndex = 79
         Me.lblLink.TabStop = True
         Me.lblLink.Text = "https://developer.example/"
+        '
+        'lblLicenseKey2
+        '
+        Me.lblLicenseKey2.AutoSize = True
+        Me.lblLicenseKey2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblLicenseKey2.Location = New System.Drawing.Point(12, 95)
+        Me.lblLicenseKey2.Name = "lblLicenseKey2"
+        Me.lblLicenseKey2.Size = New System.Drawing.Size(152, 16)
+        Me.lblLicenseKey2.TabIndex = 81
+        Me.lblLicenseKey2.Text = "ライセンスキーを削除"
         '
         'frmInfo
         '
@@ -311,4 +323,5 @@ Partial Class frmInfo
     Friend WithEvents btnOpenFolder As Button
     Friend WithEvents Label2 As Label
     Friend WithEvents lblLink As LinkLabel
+    Friend WithEvents lblLicenseKey2 As Label
 End Class

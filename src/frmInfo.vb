@@ -52,7 +52,7 @@ Public Class frmInfo
         End Try
     End Sub
 
-    Private Sub lblLicenseKey2_Click(sender As Object, e As EventArgs)
+    Private Sub lblLicenseKey2_Click(sender As Object, e As EventArgs) Handles lblLicenseKey2.Click
         Dim sMSG = "ライセンスキーを削除しても、よろしいですか？"
         Dim sTitle = "スナップシューター"
         '表示する

@@ -37,7 +37,9 @@ Partial Class frmSwReg
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label1 = New System.Windows.Forms.Label()
+        Me.picSupport = New System.Windows.Forms.PictureBox()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picSupport, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -184,6 +186,7 @@ Partial Class frmSwReg
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.picSupport)
         Me.Panel1.Controls.Add(Me.PictureBox1)
         Me.Panel1.Controls.Add(Me.btnCancel)
         Me.Panel1.Controls.Add(Me.Label5)
@@ -215,6 +218,17 @@ Partial Class frmSwReg
         Me.Label1.Text = "継続してご利用される場合には、ライセンスキーを入力し、「登録」をクリックしてください。"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
+        'picSupport
+        '
+        Me.picSupport.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.picSupport.Image = My.Resources.Resources.manual
+        Me.picSupport.Location = New System.Drawing.Point(597, 146)
+        Me.picSupport.Name = "picSupport"
+        Me.picSupport.Size = New System.Drawing.Size(36, 36)
+        Me.picSupport.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picSupport.TabIndex = 69
+        Me.picSupport.TabStop = False
+        '
         'frmSwReg
         '
         Me.AcceptButton = Me.btnOk
@@ -233,6 +247,7 @@ Partial Class frmSwReg
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "ライセンス登録"
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picSupport, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
@@ -252,4 +267,5 @@ Partial Class frmSwReg
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label1 As Label
+    Friend WithEvents picSupport As System.Windows.Forms.PictureBox
 End Class

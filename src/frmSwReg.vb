@@ -125,7 +125,18 @@ Public Class frmSwReg
         Return sDigit
     End Function
 
+    ''' <summary>
+    ''' The key is valid only when every box holds four digits and the fifth box equals the check
+    ''' digits of the first four.
+    ''' </summary>
     Public Sub checkLicense()
+        bLicenseKey = False
+        For Each txtKey As TextBox In New TextBox() {txtKey1, txtKey2, txtKey3, txtKey4, txtKey5}
+            If Not System.Text.RegularExpressions.Regex.IsMatch(txtKey.Text, "^[0-9]{4}$") Then
+                Return
+            End If
+        Next
+        bLicenseKey = (txtKey5.Text = getCheckDigit())
     End Sub
 
     Private Sub txtKey_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKey5.KeyPress, txtKey4.KeyPress, txtKey3.KeyPress, txtKey2.KeyPress, txtKey1.KeyPress
@@ -172,7 +183,7 @@ Public Class frmSwReg
         Me.Visible = False
     End Sub
 
-    Private Sub picSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSupport.Click
         Dim url As String = "https://snapshot-tool.example/"
         Process.Start(url)
     End Sub
