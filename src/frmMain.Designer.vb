@@ -28,6 +28,7 @@ Partial Class frmMain
         Me.prtMain = New System.Drawing.Printing.PrintDocument()
         Me.menTaskTray = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.dispWebPage = New System.Windows.Forms.ToolStripMenuItem()
+        Me.setLicense = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripSeparator()
         Me.marginSelect = New System.Windows.Forms.ToolStripMenuItem()
         Me.margin3 = New System.Windows.Forms.ToolStripMenuItem()
@@ -108,7 +109,7 @@ Partial Class frmMain
         '
         'menTaskTray
         '
-        Me.menTaskTray.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.dispWebPage, Me.ToolStripMenuItem2, Me.marginSelect, Me.posSelect, Me.printDlg, Me.noctrlkey, Me.noaltkey, Me.stopFunction, Me.putFile, Me.ToolStripSeparator1, Me.openFolder, Me.ToolStripMenuItem1, Me.quitApp})
+        Me.menTaskTray.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.dispWebPage, Me.setLicense, Me.ToolStripMenuItem2, Me.marginSelect, Me.posSelect, Me.printDlg, Me.noctrlkey, Me.noaltkey, Me.stopFunction, Me.putFile, Me.ToolStripSeparator1, Me.openFolder, Me.ToolStripMenuItem1, Me.quitApp})
         Me.menTaskTray.Name = "menTaskTray"
         Me.menTaskTray.Size = New System.Drawing.Size(319, 264)
         '
@@ -117,6 +118,12 @@ Partial Class frmMain
         Me.dispWebPage.Name = "dispWebPage"
         Me.dispWebPage.Size = New System.Drawing.Size(318, 22)
         Me.dispWebPage.Text = "詳しい説明（ウェブページ）"
+        '
+        'setLicense
+        '
+        Me.setLicense.Name = "setLicense"
+        Me.setLicense.Size = New System.Drawing.Size(318, 22)
+        Me.setLicense.Text = "ライセンス登録"
         '
         'ToolStripMenuItem2
         '
@@ -647,4 +654,5 @@ Partial Class frmMain
     Friend WithEvents putFile As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents openFolder As ToolStripMenuItem
+    Friend WithEvents setLicense As ToolStripMenuItem
 End Class

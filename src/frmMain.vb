@@ -680,7 +680,9 @@ Public Class frmMain
                     End If
                 End If
 
-                myBitmap.Save(sDir3 & "\" & Format(Now(), "yyyyMMdd-hhmmss-fff") & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                Dim fs As New System.IO.FileStream(sDir3 & "\" & Format(Now(), "yyyyMMdd-hhmmss-fff") & ".png", System.IO.FileMode.Create)
+                myBitmap.Save(fs, System.Drawing.Imaging.ImageFormat.Png)
+                fs.Close()
 
             Else
                 ' Static, so it survives between calls. ShowDialog runs a modal message loop in
@@ -820,7 +822,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub setLicense_Click(sender As Object, e As EventArgs)
+    Private Sub setLicense_Click(sender As Object, e As EventArgs) Handles setLicense.Click
         quitApp.Enabled = False
         frmSwReg.Visible = True
         frmSwReg.TopMost = True
