@@ -199,7 +199,7 @@ static Window find_title(Window w, const char *title, int depth)
 }
 
 /* The class name is not looked at: the program only passes a title. */
-void *FindWindowA(const char *lpClassName, const char *lpWindowName)
+void *FindWindow(const char *lpClassName, const char *lpWindowName)
 {
     Window found;
     if (!lpWindowName || !open_display())
@@ -207,11 +207,6 @@ void *FindWindowA(const char *lpClassName, const char *lpWindowName)
     found = find_title(DefaultRootWindow(dpy), lpWindowName, 0);
     pthread_mutex_unlock(&lock);
     return (void *)found;
-}
-
-void *FindWindow(const char *lpClassName, const char *lpWindowName)
-{
-    return FindWindowA(lpClassName, lpWindowName);
 }
 
 int SetForegroundWindow(void *hWnd)
