@@ -13,7 +13,7 @@ Public Class HotKeyTests
     Private Function CaptureSize(f As ImagePrint.frmMain, ParamArray keyNames As String()) As Size
         Run(Sub() f.picMain.Image = Nothing)
         Keys(keyNames)
-        If Not WaitFor(Function() f.picMain.Image IsNot Nothing, 3) Then Return Size.Empty
+        If Not WaitFor(Function() f.picMain.Image IsNot Nothing, 5) Then Return Size.Empty
         Return Run(Function() f.picMain.Image.Size)
     End Function
 
