@@ -3,13 +3,6 @@
 Public Class HotKeyTests
     Private ReadOnly pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>A started program that saves its captures, so each capture can be read back.</summary>
-    Private Function StartCapturing() As ImagePrint.frmMain
-        Dim f = StartMain()
-        Run(Sub() f.putFile.Checked = True)
-        Return f
-    End Function
-
     Private Function CaptureSize(f As ImagePrint.frmMain, ParamArray keyNames As String()) As Size
         Run(Sub() f.picMain.Image = Nothing)
         Keys(keyNames)

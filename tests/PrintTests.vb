@@ -55,10 +55,9 @@ Public Class PrintTests
 
     <Fact>
     Public Sub SaveInsteadOfPrinting_WritesDesktopPngAndCountsIt()
-        Dim f = StartMain()
-        Run(Sub() f.putFile.Checked = True)
+        Dim f = StartCapturing()
         Keys("ctrl+Print")
-        Assert.True(WaitFor(Function() IO.Directory.Exists(f.sDir3) AndAlso IO.Directory.GetFiles(f.sDir3).Length = 1))
+        Assert.True(WaitFor(Function() SavedCount(f) = 1))
         Dim png = IO.Directory.GetFiles(f.sDir3)(0)
         Assert.Matches("^\d{8}-\d{6}-\d{3}\.png$", IO.Path.GetFileName(png))
         Using saved = Image.FromFile(png)
@@ -69,28 +68,24 @@ Public Class PrintTests
 
     <Fact>
     Public Sub BlankCapture_IsNeitherSavedNorCounted()
-        Dim f = StartMain()
-        Run(Sub() f.putFile.Checked = True)
+        Dim f = StartCapturing()
         Dim w = ActiveWindow(Color.Black)
         Keys("ctrl+alt+Print")
         Assert.True(WaitFor(Function() f.picMain.Image IsNot Nothing))
         Threading.Thread.Sleep(1000)
-        Assert.False(IO.Directory.Exists(f.sDir3) AndAlso IO.Directory.GetFiles(f.sDir3).Length > 0)
+        Assert.Equal(0, SavedCount(f))
         Assert.Equal(0, Run(Function() ImagePrint.My.MyProject.Forms.frmSwReg.iExecCount))
         Run(AddressOf w.Dispose)
     End Sub
 
     <Fact>
     Public Sub UseCount_StopsAt30000()
-        Dim f = StartMain()
-        Run(Sub()
-                f.putFile.Checked = True
-                ImagePrint.My.MyProject.Forms.frmSwReg.iExecCount = 29999
-            End Sub)
+        Dim f = StartCapturing()
+        Run(Sub() ImagePrint.My.MyProject.Forms.frmSwReg.iExecCount = 29999)
         Keys("ctrl+Print")
-        Assert.True(WaitFor(Function() IO.Directory.Exists(f.sDir3) AndAlso IO.Directory.GetFiles(f.sDir3).Length = 1))
+        Assert.True(WaitFor(Function() SavedCount(f) = 1))
         Keys("ctrl+Print")
-        Assert.True(WaitFor(Function() IO.Directory.GetFiles(f.sDir3).Length = 2))
+        Assert.True(WaitFor(Function() SavedCount(f) = 2))
         Assert.Equal(30000, Run(Function() ImagePrint.My.MyProject.Forms.frmSwReg.iExecCount))
         Assert.Equal("30000", IO.File.ReadAllLines(IO.Path.Combine(f.sDir1, "license.dat")).Last())
     End Sub

@@ -76,6 +76,18 @@ Friend Module Ui
         Return main
     End Function
 
+    ''' <summary>A started program that saves its captures, so each capture can be read back.</summary>
+    Public Function StartCapturing() As ImagePrint.frmMain
+        Dim f = StartMain()
+        Run(Sub() f.putFile.Checked = True)
+        Return f
+    End Function
+
+    ''' <summary>How many captures the program has saved in its output folder.</summary>
+    Public Function SavedCount(f As ImagePrint.frmMain) As Integer
+        Return If(IO.Directory.Exists(f.sDir3), IO.Directory.GetFiles(f.sDir3).Length, 0)
+    End Function
+
     ''' <summary>
     ''' Closes frmMain as quit does. Mono's NotifyIcon does not join the form's components, so its
     ''' icon is disposed here; left to the finalizer it reaches a closed display and hangs.
