@@ -440,6 +440,7 @@ Public Class frmMain
         Try
             saveData()
             clearHotKey()
+            icoTaskTray.Dispose()
         Catch ex As Exception
 
         End Try

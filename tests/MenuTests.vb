@@ -66,7 +66,6 @@ Public Class MenuTests
         Answer(AddressOf f.quitApp.PerformClick, "Tab", "Return")
         Assert.True(WaitFor(Function() f.IsDisposed))
         Assert.Equal("11", IO.File.ReadAllLines(IO.Path.Combine(f.sDir1, "option.dat"))(0))
-        Run(AddressOf f.icoTaskTray.Dispose)
     End Sub
 
     ''' <summary>Where the opener stand-in writes what it was asked to open.</summary>

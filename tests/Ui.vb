@@ -65,6 +65,7 @@ Friend Module Ui
                                .frmInfo = Nothing
                                .frmSwReg = Nothing
                                Dim f = .frmMain
+                               started = f
                                f.sDir1 = dir
                                f.sDir3 = IO.Path.Combine(dir, "out")
                                f.Show()
@@ -88,15 +89,11 @@ Friend Module Ui
         Return If(IO.Directory.Exists(f.sDir3), IO.Directory.GetFiles(f.sDir3).Length, 0)
     End Function
 
-    ''' <summary>
-    ''' Closes frmMain as quit does. Mono's NotifyIcon does not join the form's components, so its
-    ''' icon is disposed here; left to the finalizer it reaches a closed display and hangs.
-    ''' </summary>
+    Private started As ImagePrint.frmMain
+
+    ''' <summary>Closes the started frmMain as quit does.</summary>
     Public Sub CloseMain()
-        With ImagePrint.My.MyProject.Forms
-            .frmMain.icoTaskTray.Dispose()
-            .frmMain.Close()
-        End With
+        If started IsNot Nothing Then started.Close()
     End Sub
 
     ''' <summary>Presses keys on the desktop, as a user would.</summary>
