@@ -377,28 +377,28 @@ Public Class frmMain
 
     ''' <summary>
     ''' noctrlkey removes Ctrl from the two PrintScreen combinations only; the NumPad keys always
-    ''' need Ctrl+Shift. The ids 0 to 11 must stay distinct.
+    ''' need Ctrl+Alt. The ids 0 to 11 must stay distinct.
     ''' </summary>
     Public Sub setHotKey()
         If noctrlkey.Checked = True Then
             hotkeyPrintScreen = New HotKey(Me.Handle, 0, Keys.Snapshot)
-            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Shift)
+            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Alt)
 
         Else
             hotkeyPrintScreen = New HotKey(Me.Handle, 0, Keys.Snapshot Or Keys.Control)
-            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Control Or Keys.Shift)
+            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Control Or Keys.Alt)
         End If
 
-        hotkeyNumPad0 = New HotKey(Me.Handle, 2, Keys.NumPad0 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad1 = New HotKey(Me.Handle, 3, Keys.NumPad1 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad2 = New HotKey(Me.Handle, 4, Keys.NumPad2 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad3 = New HotKey(Me.Handle, 5, Keys.NumPad3 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad4 = New HotKey(Me.Handle, 6, Keys.NumPad4 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad5 = New HotKey(Me.Handle, 7, Keys.NumPad5 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad6 = New HotKey(Me.Handle, 8, Keys.NumPad6 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad7 = New HotKey(Me.Handle, 9, Keys.NumPad7 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad8 = New HotKey(Me.Handle, 10, Keys.NumPad8 Or Keys.Control Or Keys.Shift)
-        hotkeyNumPad9 = New HotKey(Me.Handle, 11, Keys.NumPad9 Or Keys.Control Or Keys.Shift)
+        hotkeyNumPad0 = New HotKey(Me.Handle, 2, Keys.NumPad0 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad1 = New HotKey(Me.Handle, 3, Keys.NumPad1 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad2 = New HotKey(Me.Handle, 4, Keys.NumPad2 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad3 = New HotKey(Me.Handle, 5, Keys.NumPad3 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad4 = New HotKey(Me.Handle, 6, Keys.NumPad4 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad5 = New HotKey(Me.Handle, 7, Keys.NumPad5 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad6 = New HotKey(Me.Handle, 8, Keys.NumPad6 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad7 = New HotKey(Me.Handle, 9, Keys.NumPad7 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad8 = New HotKey(Me.Handle, 10, Keys.NumPad8 Or Keys.Control Or Keys.Alt)
+        hotkeyNumPad9 = New HotKey(Me.Handle, 11, Keys.NumPad9 Or Keys.Control Or Keys.Alt)
     End Sub
 
     Public Sub clearHotKey()
@@ -471,12 +471,17 @@ Public Class frmMain
         End If
 
         g.Dispose()
+        If picMain.Image IsNot Nothing Then picMain.Image.Dispose()
         picMain.Image = bmp
 
     End Sub
 
     <System.Runtime.InteropServices.DllImport("user32.dll")>
     Private Shared Function GetWindowDC(ByVal hwnd As IntPtr) As IntPtr
+    End Function
+
+    <DllImport("user32.dll")>
+    Private Shared Function ReleaseDC(ByVal hwnd As IntPtr, ByVal hdc As IntPtr) As Integer
     End Function
 
     <DllImport("user32.dll")>
@@ -517,6 +522,7 @@ Public Class frmMain
         ' that rectangle, including anything overlapping the window. A zero-size rectangle makes
         ' New Bitmap throw, which WndProc catches.
         GetWindowRect(hwnd, rc)
+        ReleaseDC(hwnd, hdc)
 
         Dim bmp As New Bitmap(rc.right - rc.left, rc.bottom - rc.top)
 
@@ -527,6 +533,7 @@ Public Class frmMain
             bmp.Size
         )
         g.Dispose()
+        If picMain.Image IsNot Nothing Then picMain.Image.Dispose()
         picMain.Image = bmp
 
         g.Dispose()
@@ -557,7 +564,7 @@ Public Class frmMain
             ' MyBase.WndProc.
             If m.Msg = &H312 AndAlso m.LParam = hotkeyPrintScreen.LParam Then
                 ' noaltkey swaps the two PrintScreen combinations: when off, the plain one
-                ' captures the whole desktop and the Shift one the active window; when on, the
+                ' captures the whole desktop and the Alt one the active window; when on, the
                 ' reverse.
                 If noaltkey.Checked = False Then
                     printScreen(-1)

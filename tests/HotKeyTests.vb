@@ -31,6 +31,10 @@ Public Class HotKeyTests
         Assert.InRange(captured.Height, 200, 202)
         Run(Sub() Assert.Equal(Color.Red.ToArgb(), DirectCast(f.picMain.Image, Bitmap).GetPixel(150, 100).ToArgb()))
         Run(AddressOf w.Dispose)
+        ' HotKey turns Keys' Shift and Alt into RegisterHotKey's MOD_SHIFT (4) and MOD_ALT (1).
+        Dim shiftF5 = Run(Function() New ImagePrint.HotKey(f.Handle, 12, System.Windows.Forms.Keys.F5 Or System.Windows.Forms.Keys.Shift))
+        shiftF5.Unregister()
+        Assert.Equal(New IntPtr(&H740004), shiftF5.LParam)
     End Sub
 
     <Fact>

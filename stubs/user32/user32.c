@@ -151,6 +151,11 @@ void *GetWindowDC(void *hwnd)
     return hwnd ? hwnd : (void *)1;
 }
 
+int ReleaseDC(void *hwnd, void *hdc)
+{
+    return hdc != NULL;
+}
+
 int GetWindowRect(void *hwnd, RECT *rect)
 {
     XWindowAttributes a;
