@@ -10,7 +10,7 @@ Friend Class HotKey
 
         ' Keys keeps the key code in the low 16 bits and the modifiers in the high 16 (Shift 1,
         ' Control 2, Alt 4 once shifted down); RegisterHotKey takes Alt 1, Control 2, Shift 4.
-        Dim nVirtKey As Integer = key And 65535
+        Dim nVirtKey As Integer = key And Keys.KeyCode
         Dim nModifiers As Integer = ((key And Keys.Alt) >> 18) Or ((key And Keys.Control) >> 16) Or ((key And Keys.Shift) >> 14)
 
         ' Same layout as the hotkey message lParam: modifiers in the low word, key in the high
