@@ -17,7 +17,7 @@ Public Class frmMain
     Const CAPTUREBLT = &H40000000
 
     Private hotkeyPrintScreen As HotKey
-    Private hotkeyCtrlPrintScreen As HotKey
+    Private hotkeyAltPrintScreen As HotKey
 
     Private hotkeyNumPad0 As HotKey
     Private hotkeyNumPad1 As HotKey
@@ -382,11 +382,11 @@ Public Class frmMain
     Public Sub setHotKey()
         If noctrlkey.Checked = True Then
             hotkeyPrintScreen = New HotKey(Me.Handle, 0, Keys.Snapshot)
-            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Alt)
+            hotkeyAltPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Alt)
 
         Else
             hotkeyPrintScreen = New HotKey(Me.Handle, 0, Keys.Snapshot Or Keys.Control)
-            hotkeyCtrlPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Control Or Keys.Alt)
+            hotkeyAltPrintScreen = New HotKey(Me.Handle, 1, Keys.Snapshot Or Keys.Control Or Keys.Alt)
         End If
 
         hotkeyNumPad0 = New HotKey(Me.Handle, 2, Keys.NumPad0 Or Keys.Control Or Keys.Alt)
@@ -403,7 +403,7 @@ Public Class frmMain
 
     Public Sub clearHotKey()
         hotkeyPrintScreen.Unregister()
-        hotkeyCtrlPrintScreen.Unregister()
+        hotkeyAltPrintScreen.Unregister()
         hotkeyNumPad0.Unregister()
         hotkeyNumPad1.Unregister()
         hotkeyNumPad2.Unregister()
@@ -618,7 +618,7 @@ Public Class frmMain
                     printScreen(8)
                     bPrintExec = True
                 End If
-            ElseIf m.Msg = &H312 AndAlso m.LParam = hotkeyCtrlPrintScreen.LParam Then
+            ElseIf m.Msg = &H312 AndAlso m.LParam = hotkeyAltPrintScreen.LParam Then
                 If noaltkey.Checked = False Then
                     printWindow()
                 Else
