@@ -225,7 +225,6 @@ Public Class frmMain
         frmSwReg.loadData(sDir)
 
         Dim sFileName As String
-        Dim sLineBuf As String
 
         Dim sLine As String
 
@@ -240,8 +239,7 @@ Public Class frmMain
             Dim sr As New System.IO.StreamReader(sFileName, System.Text.Encoding.GetEncoding("shift_jis"))
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "" Then
                     iMargin = 7
                 Else
@@ -252,8 +250,7 @@ Public Class frmMain
             End If
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "1" Then
                     noctrlkey.Checked = True
                 Else
@@ -262,8 +259,7 @@ Public Class frmMain
             End If
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "1" Then
                     printDlg.Checked = True
                 Else
@@ -273,8 +269,7 @@ Public Class frmMain
 
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "" Then
                     iSegX = -3
                 Else
@@ -283,8 +278,7 @@ Public Class frmMain
             End If
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "" Then
                     iSegY = -3
                 Else
@@ -293,8 +287,7 @@ Public Class frmMain
             End If
 
             If sr.Peek() > -1 Then
-                sLineBuf = sr.ReadLine()
-                sLine = sLineBuf
+                sLine = sr.ReadLine()
                 If sLine = "1" Then
                     noaltkey.Checked = True
                 Else
@@ -342,13 +335,10 @@ Public Class frmMain
 
         Dim sFileName As String
 
-        Dim sLine As String
-
         sFileName = sDir & "\" & FILE_OPTION
         ' Shift-JIS matches loadData; the file holds only ASCII digits.
         Dim sw As New System.IO.StreamWriter(sFileName, False, System.Text.Encoding.GetEncoding("shift_jis"))
-        sLine = iMargin.ToString
-        sw.WriteLine(sLine)
+        sw.WriteLine(iMargin.ToString)
 
         If noctrlkey.Checked = True Then
             sw.WriteLine("1")
@@ -801,8 +791,7 @@ Public Class frmMain
     Private Sub margin_Click(sender As Object, e As EventArgs) Handles margin3.Click, margin8.Click, margin12.Click, margin10.Click, margin11.Click, margin6.Click, margin5.Click, margin4.Click, margin9.Click, margin7.Click
         ' The designer Tag is a string such as "3" or "-7", converted implicitly to Integer; every
         ' item handled here needs a numeric Tag.
-        Dim sTagValue As Integer = DirectCast(sender, ToolStripMenuItem).Tag
-        iMargin = sTagValue
+        iMargin = DirectCast(sender, ToolStripMenuItem).Tag
         setCheckMargin()
 
     End Sub
@@ -869,15 +858,13 @@ Public Class frmMain
     End Sub
 
     Private Sub posSelectY_Click(sender As Object, e As EventArgs) Handles posSelectYm3.Click, posSelectYm2.Click, posSelectYm1.Click, posSelectY0.Click, posSelectYp1.Click, posSelectYp2.Click, posSelectYp3.Click, posSelectYm5.Click, posSelectYm4.Click, posSelectYp4.Click, posSelectYp5.Click, posSelectYm7.Click, posSelectYm6.Click, posSelectYp6.Click, posSelectYp7.Click
-        Dim sTagValue As Integer = DirectCast(sender, ToolStripMenuItem).Tag
-        iSegY = sTagValue
+        iSegY = DirectCast(sender, ToolStripMenuItem).Tag
         setCheckMarkSegY()
 
     End Sub
 
     Private Sub posSelectX_Click(sender As Object, e As EventArgs) Handles posSelectXm5.Click, posSelectXm4.Click, posSelectXp4.Click, posSelectXp5.Click, posSelectXm3.Click, posSelectXm2.Click, posSelectXm1.Click, posSelectX0.Click, posSelectXp1.Click, posSelectXp2.Click, posSelectXp3.Click, posSelectXm7.Click, posSelectXm6.Click, posSelectXp6.Click, posSelectXp7.Click
-        Dim sTagValue As Integer = DirectCast(sender, ToolStripMenuItem).Tag
-        iSegX = sTagValue
+        iSegX = DirectCast(sender, ToolStripMenuItem).Tag
 
         setCheckMarkSegX()
 
