@@ -722,7 +722,7 @@ Public Class frmMain
 
                 ' Orientation is chosen per capture, landscape only when wider than tall (a square
                 ' image prints portrait), and the previous setting is restored after printing.
-                Dim sPrLine As Boolean = prtMain.DefaultPageSettings.Landscape
+                Dim bLandscape As Boolean = prtMain.DefaultPageSettings.Landscape
                 If iHeight / iWidth < 1 Then
                     prtMain.DefaultPageSettings.Landscape = True
                 Else
@@ -731,7 +731,7 @@ Public Class frmMain
 
                 prtMain.Print()
 
-                prtMain.DefaultPageSettings.Landscape = sPrLine
+                prtMain.DefaultPageSettings.Landscape = bLandscape
 
             End If
 
@@ -763,8 +763,8 @@ Public Class frmMain
             Dim iWidth As Integer = e.PageBounds.Width - iMargin * 2
             Dim iHeight As Integer = e.PageBounds.Height - iMargin * 2
 
-            Dim iPrintPaperAspect As Double = iHeight / iWidth
-            Dim iImageAspect As Double = picMain.Image.Height / picMain.Image.Width
+            Dim dPrintPaperAspect As Double = iHeight / iWidth
+            Dim dImageAspect As Double = picMain.Image.Height / picMain.Image.Width
 
             Dim iGap As Integer = 0
 
@@ -772,12 +772,12 @@ Public Class frmMain
             ' the other, then moved by the offsets. Example: landscape A4 is 1169 x 827, so a
             ' margin of 28 leaves 1113 x 771 (aspect 0.693); a 1920 x 1080 capture (aspect 0.5625)
             ' is drawn 1113 x 626 with a vertical gap of (771 - 626) / 2 = 72.5, rounded to 72.
-            If iImageAspect <= iPrintPaperAspect Then
-                Dim iPrintHeight As Integer = iWidth * iImageAspect
+            If dImageAspect <= dPrintPaperAspect Then
+                Dim iPrintHeight As Integer = iWidth * dImageAspect
                 iGap = (iHeight - iPrintHeight) / 2
                 e.Graphics.DrawImage(picMain.Image, e.PageBounds.X + iMargin + iSegX, e.PageBounds.Y + iGap + iMargin + iSegY, iWidth, iPrintHeight)
             Else
-                Dim iPrintWidth As Integer = iHeight / iImageAspect
+                Dim iPrintWidth As Integer = iHeight / dImageAspect
                 iGap = (iWidth - iPrintWidth) / 2
                 e.Graphics.DrawImage(picMain.Image, e.PageBounds.X + iGap + iMargin + iSegX, e.PageBounds.Y + iMargin + iSegY, iPrintWidth, iHeight)
             End If
