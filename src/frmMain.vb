@@ -526,8 +526,6 @@ Public Class frmMain
         If picMain.Image IsNot Nothing Then picMain.Image.Dispose()
         picMain.Image = bmp
 
-        g.Dispose()
-
     End Sub
 
     <DllImport("user32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>
